@@ -1,0 +1,90 @@
+''' <summary>
+''' Runs each test as the program runs: its forms on a thread of their own, with that thread's
+''' messages pumped while the test waits.
+''' </summary>
+Module Ui
+
+    Sub RunOnUiThread(ByVal test As Action)
+        Dim exTest As Exception = Nothing
+        Dim thrUi As New Thread(Sub()
+            Try
+                test()
+            Catch ex As Exception
+                exTest = ex
+            Finally
+                For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                    frmOpen.Dispose()
+                Next
+            End Try
+        End Sub)
+
+        thrUi.SetApartmentState(ApartmentState.STA)
+        thrUi.Start()
+        thrUi.Join()
+        If exTest IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(exTest).Throw()
+    End Sub
+
+    Sub Pump(Optional ByVal intMilliseconds As Integer = 300)
+        Dim swWait As Stopwatch = Stopwatch.StartNew()
+
+        Do
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop While swWait.ElapsedMilliseconds < intMilliseconds
+    End Sub
+
+    Function StartMain() As fclsMain
+        Dim frmMain As New fclsMain
+
+        frmMain.Show()
+        Pump()
+        Return frmMain
+    End Function
+
+    ''' <summary>
+    ''' Clicks the button and returns the test window that the click opened.
+    ''' </summary>
+    Function Open(ByVal btnTest As Button) As fclsGraphics
+        Dim frmsBefore As fclsGraphics() = Application.OpenForms.OfType(Of fclsGraphics)().ToArray()
+
+        btnTest.PerformClick()
+        Pump()
+        Return Application.OpenForms.OfType(Of fclsGraphics)().Single(Function(frm) Not frmsBefore.Contains(frm))
+    End Function
+
+    ''' <summary>
+    ''' Gives the X display real input, as a user's pointer and keyboard do.
+    ''' </summary>
+    Sub Xdotool(ByVal strArguments As String)
+        Process.Start("xdotool", strArguments).WaitForExit()
+        Pump()
+    End Sub
+
+    ''' <summary>
+    ''' What the form paints, at its own size.
+    ''' </summary>
+    Function Painted(ByVal frmShown As Form) As Bitmap
+        Dim bmpForm As New Bitmap(frmShown.Width, frmShown.Height)
+
+        frmShown.DrawToBitmap(bmpForm, New Rectangle(0, 0, frmShown.Width, frmShown.Height))
+        Return bmpForm
+    End Function
+
+    ''' <summary>
+    ''' Hands the next modal dialog to answer while the program waits on it, then closes it if it is
+    ''' still open.
+    ''' </summary>
+    Sub OnNextDialog(ByVal answer As Action(Of Form))
+        Dim frmsBefore As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
+        Dim tmrWatch As New Windows.Forms.Timer With {.Interval = 100}
+
+        AddHandler tmrWatch.Tick, Sub()
+            Dim frmDialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(frm) frm.Modal AndAlso Not frmsBefore.Contains(frm))
+            If frmDialog Is Nothing Then Return
+            tmrWatch.Stop()
+            answer(frmDialog)
+            If frmDialog.Visible Then frmDialog.Close()
+        End Sub
+        tmrWatch.Start()
+    End Sub
+End Module
