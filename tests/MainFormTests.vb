@@ -98,8 +98,11 @@ Public Class MainFormTests
         RunOnUiThread(Sub()
             Dim frmMain As fclsMain = StartMain()
             Dim frmTest As fclsGraphics = Open(frmMain.btnCrosshairs)
+            Dim ptTest As Point = frmTest.PointToScreen(New Point(frmTest.Width \ 2, frmTest.Height \ 2))
 
-            Xdotool("key --window " & frmTest.Handle.ToInt64() & " Escape")
+            ' A user's click on the window gives it the keyboard.
+            Xdotool("mousemove " & ptTest.X & " " & ptTest.Y & " click 1")
+            Xdotool("key Escape")
             Assert.True(frmTest.IsDisposed)
             Assert.False(Application.OpenForms.OfType(Of fclsGraphics)().Any())
             Assert.True(frmMain.Visible)

@@ -1,26 +1,45 @@
 ''' <summary>
-''' Runs each test as the program runs: its forms on a thread of their own, with that thread's
-''' messages pumped while the test waits.
+''' Runs the tests as the program runs: every form on one thread, whose messages are pumped while
+''' a test waits.
 ''' </summary>
 Module Ui
 
+    Private ReadOnly colWork As New Collections.Concurrent.BlockingCollection(Of Action)
+    Private ReadOnly thrUi As Thread = StartUiThread()
+
+    Private Function StartUiThread() As Thread
+        Dim thrNew As New Thread(Sub()
+            For Each actWork As Action In colWork.GetConsumingEnumerable()
+                actWork()
+            Next
+        End Sub) With {.IsBackground = True}
+
+        thrNew.SetApartmentState(ApartmentState.STA)
+        thrNew.Start()
+        Return thrNew
+    End Function
+
+    ''' <summary>
+    ''' Runs the test on the one thread that shows every form, then closes what it left open.
+    ''' </summary>
     Sub RunOnUiThread(ByVal test As Action)
         Dim exTest As Exception = Nothing
-        Dim thrUi As New Thread(Sub()
-            Try
-                test()
-            Catch ex As Exception
-                exTest = ex
-            Finally
-                For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                    frmOpen.Dispose()
-                Next
-            End Try
-        End Sub)
 
-        thrUi.SetApartmentState(ApartmentState.STA)
-        thrUi.Start()
-        thrUi.Join()
+        Using evtDone As New ManualResetEventSlim()
+            colWork.Add(Sub()
+                Try
+                    test()
+                Catch ex As Exception
+                    exTest = ex
+                Finally
+                    For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                        frmOpen.Dispose()
+                    Next
+                    evtDone.Set()
+                End Try
+            End Sub)
+            evtDone.Wait()
+        End Using
         If exTest IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(exTest).Throw()
     End Sub
 
