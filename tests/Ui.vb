@@ -5,19 +5,17 @@
 Module Ui
 
     Private ReadOnly colWork As New Collections.Concurrent.BlockingCollection(Of Action)
-    Private ReadOnly thrUi As Thread = StartUiThread()
 
-    Private Function StartUiThread() As Thread
-        Dim thrNew As New Thread(Sub()
+    Sub New()
+        Dim thrUi As New Thread(Sub()
             For Each actWork As Action In colWork.GetConsumingEnumerable()
                 actWork()
             Next
         End Sub) With {.IsBackground = True}
 
-        thrNew.SetApartmentState(ApartmentState.STA)
-        thrNew.Start()
-        Return thrNew
-    End Function
+        thrUi.SetApartmentState(ApartmentState.STA)
+        thrUi.Start()
+    End Sub
 
     ''' <summary>
     ''' Runs the test on the one thread that shows every form, then closes what it left open.
