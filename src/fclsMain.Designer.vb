@@ -306,8 +306,7 @@ Partial Public Class fclsMain
         '
         'hlpSMTCHelp
         '
-        Me.hlpSMTCHelp.HelpNamespace = "C:\Documents and Settings\Jane Doe\My Documents\Visual Studio Projects\SMT" & _
-        "CHelp\HTML Help 1\SMTCHelp.chm"
+        Me.hlpSMTCHelp.HelpNamespace = "SMTCHelp.chm"
         '
         'fclsMain
         '

@@ -11,7 +11,12 @@ Public Class fclsUpdate
 	End Sub
 
 	Private Sub llblURL_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblURL.LinkClicked
-		System.Diagnostics.Process.Start(e.Link.LinkData.ToString)
+		' Mono's Process.Start of a URL fails before it reaches xdg-open, so Unix names xdg-open itself.
+		If Environment.OSVersion.Platform = PlatformID.Unix Then
+			System.Diagnostics.Process.Start("xdg-open", e.Link.LinkData.ToString)
+		Else
+			System.Diagnostics.Process.Start(e.Link.LinkData.ToString)
+		End If
 	End Sub
 
 	Private Sub fclsUpdate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -22,7 +27,7 @@ Public Class fclsUpdate
 	End Sub
 
 	Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
-		' Disposing closes the dialog, so this instance cannot be shown again.
-		Me.Dispose()
+		' Closing ends ShowDialog, which gives the main window back.
+		Me.Close()
 	End Sub
 End Class

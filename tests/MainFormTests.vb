@@ -157,6 +157,24 @@ Public Class MainFormTests
         End Sub)
     End Sub
 
+    <Fact>
+    Public Sub HelpHelpOpensCompiledHelpFileInViewer()
+        Dim strViewed As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Dim strGot As String = Nothing
+
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", RecordingProgram(strViewed))
+        ' The start runs the program from its own folder, where the help file is.
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        RunOnUiThread(Sub()
+            StartMain().menHelpHelp.PerformClick()
+            strGot = WaitForRecord(strViewed)
+        End Sub)
+        Assert.Equal("SMTCHelp.chm", strGot)
+        Dim strHelp As String = Text.Encoding.ASCII.GetString(File.ReadAllBytes(strGot))
+        Assert.StartsWith("ITSF", strHelp)
+        Assert.Contains("/SMTCHelp.html", strHelp)
+    End Sub
+
     ''' <summary>
     ''' Clicks the button, checks what the window it opens paints, and closes that window.
     ''' </summary>

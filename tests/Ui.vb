@@ -78,6 +78,39 @@ Module Ui
     End Sub
 
     ''' <summary>
+    ''' Clicks the control as a user does, near its left edge, where a link label's text begins.
+    ''' </summary>
+    Sub ClickOn(ByVal ctlTarget As Control)
+        Dim ptTarget As Point = ctlTarget.PointToScreen(New Point(10, ctlTarget.Height \ 2))
+
+        Xdotool("mousemove " & ptTarget.X & " " & ptTarget.Y & " click 1")
+    End Sub
+
+    ''' <summary>
+    ''' Writes a script to stand for a program that the code starts: it writes the argument it gets
+    ''' to the record file.
+    ''' </summary>
+    Function RecordingProgram(ByVal strRecord As String) As String
+        Dim strScript As String = Path.GetTempFileName()
+
+        File.WriteAllText(strScript, "#!/bin/sh" & vbLf & "printf %s ""$1"" > """ & strRecord & ".part"" && mv """ & strRecord & ".part"" """ & strRecord & """" & vbLf)
+        Process.Start("chmod", "+x " & strScript).WaitForExit()
+        Return strScript
+    End Function
+
+    ''' <summary>
+    ''' What the recording program got, once it has run, or Nothing after ten seconds.
+    ''' </summary>
+    Function WaitForRecord(ByVal strRecord As String) As String
+        Dim swWait As Stopwatch = Stopwatch.StartNew()
+
+        Do Until File.Exists(strRecord) OrElse swWait.ElapsedMilliseconds > 10000
+            Pump(100)
+        Loop
+        Return If(File.Exists(strRecord), File.ReadAllText(strRecord), Nothing)
+    End Function
+
+    ''' <summary>
     ''' What the form paints, at its own size.
     ''' </summary>
     Function Painted(ByVal frmShown As Form) As Bitmap

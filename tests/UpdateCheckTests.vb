@@ -5,12 +5,40 @@
 Public Class UpdateCheckTests
 
     <Fact>
-    Public Sub NewerVersionOnServerShowsUpdateDialog()
-        Dim frmShown As Form = CheckForUpdates(ServeVersion("9.9.9.9" & vbCrLf))
-        Dim frmUpdate As fclsUpdate = Assert.IsType(Of fclsUpdate)(frmShown)
+    Public Sub NewerVersionShowsUpdateDialogWhoseLinkOpensBrowserAndWhoseOKGivesMainWindowBack()
+        Dim strBrowsed As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Dim frmUpdate As fclsUpdate = Nothing
+        Dim strUrl As String = Nothing
+        Dim blnOpenAfterLink As Boolean
 
+        Environment.SetEnvironmentVariable("BROWSER", RecordingProgram(strBrowsed))
+        WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", ServeVersion("9.9.9.9" & vbCrLf))
+        RunOnUiThread(Sub()
+            Dim frmMain As fclsMain = StartMain()
+            ' Throws out of a ShowDialog that OK left running, so that the test fails instead of hanging.
+            Dim tmrWatchdog As New Windows.Forms.Timer With {.Interval = 10000}
+
+            AddHandler tmrWatchdog.Tick, Sub()
+                tmrWatchdog.Stop()
+                Throw New TimeoutException("OK did not end the update dialog's ShowDialog")
+            End Sub
+            OnNextDialog(Sub(frmDialog)
+                frmUpdate = frmDialog
+                ClickOn(frmUpdate.llblURL)
+                strUrl = WaitForRecord(strBrowsed)
+                blnOpenAfterLink = frmUpdate.Visible
+                ClickOn(frmUpdate.btnOK)
+                tmrWatchdog.Start()
+            End Sub)
+            frmMain.menFileCheckForUpdates.PerformClick()
+            tmrWatchdog.Stop()
+            ClickOn(frmMain.btnBoxes)
+            Assert.Single(Application.OpenForms.OfType(Of fclsGraphics)())
+        End Sub)
         Assert.Equal(GetType(fclsMain).Assembly.GetName().Version.ToString(), frmUpdate.lblThisVersion.Text)
         Assert.Equal("9.9.9.9" & vbCrLf, frmUpdate.lblVersion.Text)
+        Assert.Equal("http://www.vendor.example/smtc", strUrl)
+        Assert.True(blnOpenAfterLink)
     End Sub
 
     <Fact>
