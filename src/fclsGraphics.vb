@@ -42,9 +42,6 @@ Public Class fclsGraphics
     Private Sub fclsGraphics_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         If e.KeyChar = ChrW(27) Then
             Me.Close()
-            ' Cursor.Hide and Cursor.Show are counted, so this call balances the single Hide in
-            ' Load.
-            Windows.Forms.Cursor.Show()
         End If
     End Sub
 
@@ -64,6 +61,9 @@ Public Class fclsGraphics
     ''' Disposes of the form after the form closes.
     ''' </summary>
     Private Sub fclsGraphics_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+        ' Cursor.Hide and Cursor.Show are counted, so this call balances the single Hide in
+        ' Load, whichever way the form is closed.
+        Windows.Forms.Cursor.Show()
         Me.Dispose()
     End Sub
 
@@ -218,8 +218,19 @@ Public Class fclsGraphics
                         Next
                         shade += 1
                     End While
+                    greenPen.Dispose()
                 End With
         End Select
+
+        ' Release the brushes made for this paint.
+        redBrush.Dispose()
+        greenBrush.Dispose()
+        blueBrush.Dispose()
+        blackBrush.Dispose()
+        whiteBrush.Dispose()
+        yellowBrush.Dispose()
+        cyanBrush.Dispose()
+        magentaBrush.Dispose()
     End Sub
 
     ''' <summary>
