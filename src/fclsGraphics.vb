@@ -95,7 +95,7 @@ Public Class fclsGraphics
         Dim endY As Integer
         ' Variables for the grey scale pattern.
         Dim lineIndex As Integer
-        Dim greenPen As Pen
+        Dim greyPen As Pen
         Dim lineTop As Integer
         Dim lineBottom As Integer
         Dim currentX As Integer
@@ -199,7 +199,7 @@ Public Class fclsGraphics
                 End With
             Case Pattern.Greys
                 With e.Graphics()
-                    greenPen = New Pen(Color.FromArgb(0, 0, 0))
+                    greyPen = New Pen(Color.FromArgb(0, 0, 0))
                     lineTop = 0
                     lineBottom = Me.Height
                     currentX = 0
@@ -211,14 +211,14 @@ Public Class fclsGraphics
                     While currentX <= Me.Width And shade <= 255
                         ' One pen is reused for the whole ramp, with its colour changed for each
                         ' shade.
-                        greenPen.Color = Color.FromArgb(shade, shade, shade)
+                        greyPen.Color = Color.FromArgb(shade, shade, shade)
                         For lineIndex = 1 To linesPerShade
-                            .DrawLine(greenPen, currentX, lineTop, currentX, lineBottom)
+                            .DrawLine(greyPen, currentX, lineTop, currentX, lineBottom)
                             currentX += 1
                         Next
                         shade += 1
                     End While
-                    greenPen.Dispose()
+                    greyPen.Dispose()
                 End With
         End Select
 
