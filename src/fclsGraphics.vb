@@ -40,7 +40,7 @@ Public Class fclsGraphics
     ''' the graphics window.
     ''' </summary>
     Private Sub fclsGraphics_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        If e.KeyChar = ChrW(27) Then
+        If e.KeyChar = ChrW(Keys.Escape) Then
             Me.Close()
         End If
     End Sub
