@@ -208,7 +208,7 @@ Public Class fclsMain
     End Sub
 
     Private Sub menFileCheckForUpdates_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menFileCheckForUpdates.Click
-        Dim bytBuffr() As Byte
+        Dim bytBuffer() As Byte
         Dim strVersionURL As String = "http://updates.example/smtc/smtcver.dat"
         Dim wbvUpdateThis As New WebClient
         Dim strVersion As String
@@ -216,16 +216,16 @@ Public Class fclsMain
         Try
             ' Blocks the UI thread until the download finishes or fails. Only WebException is
             ' handled here; any other exception goes up to the caller.
-            bytBuffr = wbvUpdateThis.DownloadData(strVersionURL)
+            bytBuffer = wbvUpdateThis.DownloadData(strVersionURL)
         Catch exVersionCheck As WebException
             MsgBox("The server is not responding. Please check your internet connection and try again.", MsgBoxStyle.Exclamation, "Update Check")
-            ' Leaving here keeps the code below from reading bytBuffr before it has been assigned.
+            ' Leaving here keeps the code below from reading bytBuffer before it has been assigned.
             Exit Sub
         End Try
 
         ' Bytes outside the ASCII range decode as '?'. The text keeps any line ending, and that
         ' untrimmed text is what the update dialog shows.
-        strVersion = Encoding.ASCII.GetString(bytBuffr)
+        strVersion = Encoding.ASCII.GetString(bytBuffer)
 
         ' Reads the file version resource of this executable, not the assembly version.
         Dim strThisVersion As String = FileVersionInfo.GetVersionInfo(Assembly.GetExecutingAssembly.Location).FileVersion
