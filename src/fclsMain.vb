@@ -246,12 +246,12 @@ Public Class fclsMain
         End If
 
         If blnNewer Then
-            Dim fclsUpdates As New fclsUpdate
+            Dim frmUpdate As New fclsUpdate
             ' The update dialog gets the raw version strings, so it shows exactly what was read
             ' and downloaded.
-            fclsUpdates.lblThisVersion.Text = strThisVersion
-            fclsUpdates.lblVersion.Text = strVersion
-            fclsUpdates.ShowDialog()
+            frmUpdate.lblThisVersion.Text = strThisVersion
+            frmUpdate.lblVersion.Text = strVersion
+            frmUpdate.ShowDialog()
         Else
             MsgBox("You have the latest version of Show Me The Colors! No update is necessary.", , "Update Check")
         End If
